@@ -11,6 +11,7 @@ Namespace ASP
     ''' </summary>
     Public Class billing_paymentmode_aspx
         Inherits Global.Billing_PaymentMode
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
