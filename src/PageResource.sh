@@ -14,12 +14,12 @@ if [ "$slots" != "$heads" ]; then
     exit 1
 fi
 awk -v markup="$markup" '
-    function put(   pad, cut, text) {
-        if (length(frag) > size) { printf "%s: error: the fragment at %d is %d bytes, longer than its slot of %d\n", markup, start, length(frag), size > "/dev/stderr"; bad = 1; exit 1 }
+    function put(   pad, cut, i) {
+        if (length(frag) > size) { printf "%s: error: the fragment at %d is %d bytes, longer than its slot of %d\n", markup, start, length(frag), size > "/dev/stderr"; exit 1 }
         cut = 0
         for (i = length(frag); i > 0; i--) if (substr(frag, i, 1) == "\n") { cut = i; break }
         pad = sprintf("%" (size - length(frag)) "s", "")
-        printf "%s%s%s", substr(frag, 1, cut), (size > length(frag) ? pad : ""), substr(frag, cut + 1)
+        printf "%s%s%s", substr(frag, 1, cut), pad, substr(frag, cut + 1)
     }
     { sub(/\r$/, "") }
     /^#### [0-9]+$/ { if (started) { size = $2 - start; put() } start = $2; frag = ""; started = 1; first = 1; next }

@@ -120,7 +120,7 @@ Public Class PaymentModeTests
         fields("__EVENTTARGET") = "ddlBankpymt"
         fields("ScriptManager1") = "UpdatePanel1|ddlBankpymt"
         fields("__ASYNCPOST") = "true"
-        Return site.Post("/Billing/PaymentMode.aspx?amt=1000", New FormUrlEncodedContent(fields), "X-MicrosoftAjax: Delta=true")
+        Return site.Post("/Billing/PaymentMode.aspx?amt=1000", New FormUrlEncodedContent(fields), ajaxDelta:=True)
     End Function
 
     ' Job 4: the page method answers a machine's code, the default machine for "undefined", and

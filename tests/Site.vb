@@ -49,9 +49,10 @@ Public Class Site
         Return Client.GetAsync(Url & "/Billing/PaymentMode.aspx?" & query).Result.Content.ReadAsStringAsync().Result
     End Function
 
-    Public Function Post(ByVal path As String, ByVal content As HttpContent, Optional ByVal header As String = Nothing) As String
+    ''' <summary>Posts to the site; with ajaxDelta, as a partial postback.</summary>
+    Public Function Post(ByVal path As String, ByVal content As HttpContent, Optional ByVal ajaxDelta As Boolean = False) As String
         Dim request As New HttpRequestMessage(HttpMethod.Post, Url & path) With {.Content = content}
-        If header IsNot Nothing Then request.Headers.Add(header.Split(":"c)(0), header.Split(":"c)(1).Trim())
+        If ajaxDelta Then request.Headers.Add("X-MicrosoftAjax", "Delta=true")
         Return Client.SendAsync(request).Result.Content.ReadAsStringAsync().Result
     End Function
 
