@@ -43,7 +43,7 @@ serve() {
     nginx -p "$PWD/" -c nginx.conf &
     trap 'kill $(jobs -p) 2>/dev/null; wait' EXIT
     for _ in $(seq 60); do
-        curl -s -o /dev/null http://127.0.0.1:8080/Login.aspx && return
+        curl -sf -o /dev/null http://127.0.0.1:8080/Login.aspx && return
         sleep 1
     done
     echo "the site did not answer" >&2

@@ -201,7 +201,7 @@ Partial Class Billing_PaymentMode
                         outstand = 0
                         outstand = CDbl(Request("amt").Replace(",", "")) - (CDbl(txtChequeDDAmt.Value) + CDbl(txtCardAmt.Value))
                         txtcashsettled.Value = FormatNumber(outstand, (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
-                        txttotalsettled.Value = FormatNumber(Request("amt").Replace(",", ""), (Convert.ToInt32(decimalCount)), , , TriState.UseDefault)
+                        txttotalsettled.Value = FormatNumber(Request("amt").Replace(",", ""), (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
                         Dim returnamt As Double
                         returnamt = 0
                         returnamt = CDbl(txtChequeDDAmt.Value) + CDbl(txtCardAmt.Value)

@@ -3,18 +3,18 @@ Imports System.Net.Http
 
 Public Class PaymentModeTests
 
-    ' Job 1: a new payment fills the amounts in the hospital's decimals, the lists, the part-pay
-    ' receipt number and date, the mandatory marks and the user.
+    ' Job 1: a new payment fills the amounts in the hospital's decimals with no thousands separator,
+    ' the lists, the part-pay receipt number and date, the mandatory marks and the user.
     <Fact>
     Public Sub OpensForNewPayment()
         Dim site As New Site()
         site.AddHospitalRows()
         site.SignIn("H1")
-        Dim html As String = site.GetPage("amt=250.5")
-        Assert.Equal("250.500", Site.Value(html, "txtPatpay"))
-        Assert.Equal("250.500", Site.Value(html, "txtCashAmt"))
-        Assert.Equal("250.500", Site.Value(html, "txtcashsettled"))
-        Assert.Equal("250.500", Site.Value(html, "txttotalsettled"))
+        Dim html As String = site.GetPage("amt=1250.5")
+        Assert.Equal("1250.500", Site.Value(html, "txtPatpay"))
+        Assert.Equal("1250.500", Site.Value(html, "txtCashAmt"))
+        Assert.Equal("1250.500", Site.Value(html, "txtcashsettled"))
+        Assert.Equal("1250.500", Site.Value(html, "txttotalsettled"))
         Assert.Equal("3", Site.Value(html, "hfdecimalcount"))
         Assert.Contains("<option value=""0"">--Select--</option>" & vbCrLf & vbTab & vbTab & "<option value=""B,1"">Cheque</option>", html)
         Assert.Contains("<option value=""0"">--Select--</option>" & vbCrLf & vbTab & vbTab & "<option value=""HDF,SW1"">Front desk</option>", html)
