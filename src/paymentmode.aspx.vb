@@ -7,15 +7,13 @@ Imports System.Text
 
 Partial Class Billing_PaymentMode
     Inherits System.Web.UI.Page
-    Dim _genFn As New GenFunction
     Dim decimalCount As Decimal
     Dim _genfun As New GenFunction
-    Dim id As String
     Dim _BillingBLL As New BillingBLL
     Dim dtMandatory As New DataTable
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
-            _genFn.CheckSession()
+            _genfun.CheckSession()
             Dim dto As New HospitalDto
             Dim HBLL As New HospitalBLL
             Dim _Criteria As New Criteria
@@ -295,13 +293,12 @@ Partial Class Billing_PaymentMode
     Private Sub Reset_Control(ByVal control As Control)
         Try
             Dim ctrlChild As Control
-            Dim assetId, manName As String
+            Dim manName As String
             Dim ckeck As Integer
             For Each ctrl As Control In control.Controls
                 If TypeOf (ctrl) Is HtmlControls.HtmlInputText Then
                     Dim child As HtmlControls.HtmlInputText
                     child = DirectCast(ctrl, HtmlControls.HtmlInputText)
-                    assetId = child.ID
                     manName = child.Attributes("data-manname")
                     If manName <> "" Then
                         ' This is the count of mandatory rows whose field equals the name, so any
@@ -317,7 +314,6 @@ Partial Class Billing_PaymentMode
                 ElseIf TypeOf (ctrl) Is TextBox Then
                     Dim child As TextBox
                     child = DirectCast(ctrl, TextBox)
-                    assetId = child.ID
                     manName = child.Attributes("data-manname")
                     If manName <> "" Then
                         ckeck = dtMandatory.Select("MDC_FIELD='" + manName + "'").Count
