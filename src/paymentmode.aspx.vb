@@ -151,32 +151,32 @@ Partial Class Billing_PaymentMode
                                 ddlSwipe.SelectedValue = "0"
                             End If
                         End If
-                        Dim toatlcash, diff As Double
-                        toatlcash = 0
+                        Dim totalcash, diff As Double
+                        totalcash = 0
                         diff = 0
                         ' If cash alone covers the payable amount, settled equals payable, for
                         ' example payable 1000 with cash 1200 and nothing else gives diff -200,
                         ' shown as a 200 return.
                         If Val(txtCashAmt.Value) >= Val(txtPatpay.Value) Then
-                            toatlcash = CDbl(txtCashAmt.Value) + (CDbl(txtChequeDDAmt.Value) + CDbl(txtCardAmt.Value))
+                            totalcash = CDbl(txtCashAmt.Value) + (CDbl(txtChequeDDAmt.Value) + CDbl(txtCardAmt.Value))
                             txtcashsettled.Value = FormatNumber(txtPatpay.Value, (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
                             txttotalsettled.Value = FormatNumber(txtPatpay.Value, (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
 
-                            diff = CDbl(txtPatpay.Value) - CDbl(toatlcash)
+                            diff = CDbl(txtPatpay.Value) - CDbl(totalcash)
                         Else
-                            toatlcash = CDbl(txtCashAmt.Value) + (CDbl(txtChequeDDAmt.Value) + CDbl(txtCardAmt.Value))
+                            totalcash = CDbl(txtCashAmt.Value) + (CDbl(txtChequeDDAmt.Value) + CDbl(txtCardAmt.Value))
                             txtcashsettled.Value = FormatNumber(txtCashAmt.Value, (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
                             ' If cash is short but cash plus cheque plus card overshoots, cash
                             ' settled is cut to payable minus the non-cash amounts, so payable
                             ' 1000 with cash 600, cheque 300 and card 200 settles 500 in cash,
                             ' 1000 in total, and returns 100.
-                            If toatlcash > Val(txtPatpay.Value) Then
+                            If totalcash > Val(txtPatpay.Value) Then
                                 txtcashsettled.Value = FormatNumber(Val(txtPatpay.Value) - (CDbl(txtChequeDDAmt.Value) + CDbl(txtCardAmt.Value)), (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
                                 txttotalsettled.Value = FormatNumber(Val(txtPatpay.Value), (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
                             Else
-                                txttotalsettled.Value = FormatNumber(toatlcash, (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
+                                txttotalsettled.Value = FormatNumber(totalcash, (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
                             End If
-                            diff = CDbl(txtPatpay.Value) - CDbl(toatlcash)
+                            diff = CDbl(txtPatpay.Value) - CDbl(totalcash)
 
                         End If
                         ' A diff of exactly zero is labelled "Pending Amount" here, but the bank
@@ -228,7 +228,7 @@ Partial Class Billing_PaymentMode
     Private Sub SelectBank()
         Dim dtbank As New DataTable
         Dim drpv As String
-        Dim arrinsurancetype() As String
+        Dim arrpaymenttype() As String
         Dim opadvnce As New OPAdvanceBLL
         dtbank.Clear()
         dtbank = opadvnce.GetBankDetails()
@@ -242,11 +242,11 @@ Partial Class Billing_PaymentMode
         End If
 
         drpv = ddlBankpymt.SelectedValue.ToString
-        arrinsurancetype = drpv.Split(",")
+        arrpaymenttype = drpv.Split(",")
         ' Split always returns at least one element, so the placeholder "0" reaches the free-text
         ' branch.
-        If arrinsurancetype.Length > 0 Then
-            If arrinsurancetype(0) = "B" Then
+        If arrpaymenttype.Length > 0 Then
+            If arrpaymenttype(0) = "B" Then
                 ddlBank.Visible = True
                 _genfun.RunScript(Me, "$('#txtBankName').removeAttr('style');$('#txtBankName').attr('style','width:100%;display:none');", True)
             Else
@@ -294,7 +294,7 @@ Partial Class Billing_PaymentMode
         Try
             Dim ctrlChild As Control
             Dim manName As String
-            Dim ckeck As Integer
+            Dim mandatoryCount As Integer
             For Each ctrl As Control In control.Controls
                 If TypeOf (ctrl) Is HtmlControls.HtmlInputText Then
                     Dim child As HtmlControls.HtmlInputText
@@ -303,8 +303,8 @@ Partial Class Billing_PaymentMode
                     If manName <> "" Then
                         ' This is the count of mandatory rows whose field equals the name, so any
                         ' count above zero marks the control.
-                        ckeck = dtMandatory.Select("MDC_FIELD='" + manName + "'").Count
-                        If ckeck > 0 Then
+                        mandatoryCount = dtMandatory.Select("MDC_FIELD='" + manName + "'").Count
+                        If mandatoryCount > 0 Then
                             child.Attributes.Add("style", "border-left: 3px solid red;")
                         End If
                         Dim aByte As Byte() = Encoding.ASCII.GetBytes(manName)
@@ -316,10 +316,10 @@ Partial Class Billing_PaymentMode
                     child = DirectCast(ctrl, TextBox)
                     manName = child.Attributes("data-manname")
                     If manName <> "" Then
-                        ckeck = dtMandatory.Select("MDC_FIELD='" + manName + "'").Count
+                        mandatoryCount = dtMandatory.Select("MDC_FIELD='" + manName + "'").Count
                         ' Mandatory card fields get no red border; instead a "Y" is set in the
                         ' hidden flag that matches each of the four card columns.
-                        If ckeck > 0 Then
+                        If mandatoryCount > 0 Then
                             If manName = "BMC_CARDNO" Then
                                 hdncardno.Value = "Y"
                             End If
@@ -342,8 +342,8 @@ Partial Class Billing_PaymentMode
                     child = DirectCast(ctrl, HtmlControls.HtmlSelect)
                     manName = child.Attributes("data-manname")
                     If manName <> "" Then
-                        ckeck = dtMandatory.Select("MDC_FIELD='" + manName + "'").Count
-                        If ckeck > 0 Then
+                        mandatoryCount = dtMandatory.Select("MDC_FIELD='" + manName + "'").Count
+                        If mandatoryCount > 0 Then
                             child.Attributes.Add("style", "border-left: 3px solid red;")
                         End If
                         Dim aByte As Byte() = Encoding.ASCII.GetBytes(manName)
@@ -355,8 +355,8 @@ Partial Class Billing_PaymentMode
                     child = DirectCast(ctrl, DropDownList)
                     manName = child.Attributes("data-manname")
                     If manName <> "" Then
-                        ckeck = dtMandatory.Select("MDC_FIELD='" + manName + "'").Count
-                        If ckeck > 0 Then
+                        mandatoryCount = dtMandatory.Select("MDC_FIELD='" + manName + "'").Count
+                        If mandatoryCount > 0 Then
                             child.Attributes.Add("style", "border-left: 3px solid red;")
                         End If
                         Dim aByte As Byte() = Encoding.ASCII.GetBytes(manName)
@@ -387,7 +387,7 @@ Partial Class Billing_PaymentMode
         Dim _dicresult As New Dictionary(Of String, String)()
         Dim _OPAdvanceBLL As New OPAdvanceBLL()
         Dim _genFn = New GenFunction()
-        Dim hoCode As String = ""
+        Dim bkcCode As String = ""
         Try
             ' A missing "swcode" key throws, and the method then returns Nothing.
             Dim strswcode As String = paramData("swcode")
@@ -396,8 +396,8 @@ Partial Class Billing_PaymentMode
             If strswcode = "undefined" Then
                 strswcode = ""
             End If
-            hoCode = _OPAdvanceBLL.GetDefaultSwipemachine(strswcode)
-            _dicresult.Add("Bkc_Code", hoCode)
+            bkcCode = _OPAdvanceBLL.GetDefaultSwipemachine(strswcode)
+            _dicresult.Add("Bkc_Code", bkcCode)
             Return _dicresult
         Catch ex As Exception
             _genFn.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + Web.HttpContext.Current.Request.RawUrl, ex, "", "")
