@@ -162,7 +162,7 @@ Partial Class Billing_PaymentMode
                             txtcashsettled.Value = FormatNumber(txtPatpay.Value, (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
                             txttotalsettled.Value = FormatNumber(txtPatpay.Value, (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
 
-                            diff = CDbl(txtPatpay.Value) - CDbl(totalcash)
+                            diff = CDbl(txtPatpay.Value) - totalcash
                         Else
                             totalcash = CDbl(txtCashAmt.Value) + (CDbl(txtChequeDDAmt.Value) + CDbl(txtCardAmt.Value))
                             txtcashsettled.Value = FormatNumber(txtCashAmt.Value, (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
@@ -176,7 +176,7 @@ Partial Class Billing_PaymentMode
                             Else
                                 txttotalsettled.Value = FormatNumber(totalcash, (Convert.ToInt32(decimalCount)), , , TriState.UseDefault).Replace(",", "")
                             End If
-                            diff = CDbl(txtPatpay.Value) - CDbl(totalcash)
+                            diff = CDbl(txtPatpay.Value) - totalcash
 
                         End If
                         ' A diff of exactly zero is labelled "Pending Amount" here, but the bank
@@ -227,7 +227,6 @@ Partial Class Billing_PaymentMode
     ''' </summary>
     Private Sub SelectBank()
         Dim dtbank As New DataTable
-        Dim drpv As String
         Dim arrpaymenttype() As String
         Dim opadvnce As New OPAdvanceBLL
         dtbank.Clear()
@@ -241,8 +240,7 @@ Partial Class Billing_PaymentMode
             ddlBank.Items.Insert(0, New Web.UI.WebControls.ListItem("--Select--", "0"))
         End If
 
-        drpv = ddlBankpymt.SelectedValue.ToString
-        arrpaymenttype = drpv.Split(",")
+        arrpaymenttype = ddlBankpymt.SelectedValue.Split(",")
         ' Split always returns at least one element, so the placeholder "0" reaches the free-text
         ' branch.
         If arrpaymenttype.Length > 0 Then
@@ -266,7 +264,7 @@ Partial Class Billing_PaymentMode
         ' this handler.
         totalcash = CDbl(txtCashAmt.Value) + (CDbl(txtChequeDDAmt.Value) + CDbl(txtCardAmt.Value))
 
-        diff = CDbl(txtPatpay.Value) - CDbl(totalcash)
+        diff = CDbl(txtPatpay.Value) - totalcash
 
         ' Payable 1000 against total 1000 gives diff 0, shown as a return of 0.
         If diff <= 0 Then
@@ -307,9 +305,7 @@ Partial Class Billing_PaymentMode
                         If mandatoryCount > 0 Then
                             child.Attributes.Add("style", "border-left: 3px solid red;")
                         End If
-                        Dim aByte As Byte() = Encoding.ASCII.GetBytes(manName)
-                        Dim encodedText = Convert.ToBase64String(aByte)
-                        child.Attributes("data-manname") = encodedText
+                        child.Attributes("data-manname") = Convert.ToBase64String(Encoding.ASCII.GetBytes(manName))
                     End If
                 ElseIf TypeOf (ctrl) Is TextBox Then
                     Dim child As TextBox
@@ -333,9 +329,7 @@ Partial Class Billing_PaymentMode
                                 hdnreceipt.Value = "Y"
                             End If
                         End If
-                        Dim aByte As Byte() = Encoding.ASCII.GetBytes(manName)
-                        Dim encodedText = Convert.ToBase64String(aByte)
-                        child.Attributes("data-manname") = encodedText
+                        child.Attributes("data-manname") = Convert.ToBase64String(Encoding.ASCII.GetBytes(manName))
                     End If
                 ElseIf TypeOf (ctrl) Is HtmlControls.HtmlSelect Then
                     Dim child As HtmlControls.HtmlSelect
@@ -346,9 +340,7 @@ Partial Class Billing_PaymentMode
                         If mandatoryCount > 0 Then
                             child.Attributes.Add("style", "border-left: 3px solid red;")
                         End If
-                        Dim aByte As Byte() = Encoding.ASCII.GetBytes(manName)
-                        Dim encodedText = Convert.ToBase64String(aByte)
-                        child.Attributes("data-manname") = encodedText
+                        child.Attributes("data-manname") = Convert.ToBase64String(Encoding.ASCII.GetBytes(manName))
                     End If
                 ElseIf TypeOf (ctrl) Is DropDownList Then
                     Dim child As DropDownList
@@ -359,9 +351,7 @@ Partial Class Billing_PaymentMode
                         If mandatoryCount > 0 Then
                             child.Attributes.Add("style", "border-left: 3px solid red;")
                         End If
-                        Dim aByte As Byte() = Encoding.ASCII.GetBytes(manName)
-                        Dim encodedText = Convert.ToBase64String(aByte)
-                        child.Attributes("data-manname") = encodedText
+                        child.Attributes("data-manname") = Convert.ToBase64String(Encoding.ASCII.GetBytes(manName))
                     End If
                 End If
             Next
