@@ -95,22 +95,13 @@ Namespace ASP
             Dim ctrl As HtmlHead = New HtmlHead("head")
             Me.Head1 = ctrl
             ctrl.ID = "Head1"
-            Dim metaControl As HtmlMeta = Me.__BuildControl__control2()
-            Dim titleControl As HtmlTitle
-            Dim styleLink As HtmlLink
-            Dim recordLink As HtmlLink
-            Dim jqueryLink As HtmlLink
             Dim parser As IParserAccessor = CType(ctrl, IParserAccessor)
             ' The charset meta is added first, so it renders ahead of the title and stylesheets.
-            parser.AddParsedSubObject(metaControl)
-            titleControl = Me.__BuildControl__control3()
-            parser.AddParsedSubObject(titleControl)
-            styleLink = Me.__BuildControl__control4()
-            parser.AddParsedSubObject(styleLink)
-            recordLink = Me.__BuildControl__control5()
-            parser.AddParsedSubObject(recordLink)
-            jqueryLink = Me.__BuildControl__control6()
-            parser.AddParsedSubObject(jqueryLink)
+            parser.AddParsedSubObject(Me.__BuildControl__control2())
+            parser.AddParsedSubObject(Me.__BuildControl__control3())
+            parser.AddParsedSubObject(Me.__BuildControl__control4())
+            parser.AddParsedSubObject(Me.__BuildControl__control5())
+            parser.AddParsedSubObject(Me.__BuildControl__control6())
             ' With this delegate set, the head renders only through __RenderHead1, which
             ' interleaves these five children with resource text.
             ctrl.SetRenderMethodDelegate(New RenderMethod(AddressOf Me.__RenderHead1))
@@ -757,9 +748,8 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
         Private Sub __BuildControl__control8(ByVal __ctrl As Control)
-            Dim cardNoHidden As HtmlInputHidden = Me.__BuildControlhdncardno()
             Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
-            parser.AddParsedSubObject(cardNoHidden)
+            parser.AddParsedSubObject(Me.__BuildControlhdncardno())
             parser.AddParsedSubObject(Me.__BuildControlhdncardname())
             parser.AddParsedSubObject(Me.__BuildControlhdnexpiry())
             parser.AddParsedSubObject(Me.__BuildControlhdnreceipt())
@@ -936,26 +926,20 @@ Namespace ASP
             Dim ctrl As HtmlForm = New HtmlForm()
             Me.form1 = ctrl
             ctrl.ID = "form1"
-            Dim scriptManagerControl As ScriptManager
-            Dim progressControl As UpdateProgress
-            Dim panelControl As UpdatePanel
             Dim parser As IParserAccessor = CType(ctrl, IParserAccessor)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
             ' The ScriptManager is added ahead of divLoadMessage and UpdatePanel1 because both
             ' look it up during initialization. They throw if it does not come before them in the
             ' tree.
-            scriptManagerControl = Me.__BuildControlScriptManager1()
-            parser.AddParsedSubObject(scriptManagerControl)
+            parser.AddParsedSubObject(Me.__BuildControlScriptManager1())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
             ' The progress template is shown while an asynchronous postback from UpdatePanel1 is
             ' running.
-            progressControl = Me.__BuildControldivLoadMessage()
-            parser.AddParsedSubObject(progressControl)
+            parser.AddParsedSubObject(Me.__BuildControldivLoadMessage())
             ' divMessage starts hidden and empty, and sits outside UpdatePanel1, so partial
             ' postbacks do not overwrite its content.
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <div id=""divMessage"" class=""divNormalMessage"" style=""display: none"">" & vbCrLf & "    </div>" & vbCrLf & "    "))
-            panelControl = Me.__BuildControlUpdatePanel1()
-            parser.AddParsedSubObject(panelControl)
+            parser.AddParsedSubObject(Me.__BuildControlUpdatePanel1())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
             Return ctrl
         End Function
@@ -965,17 +949,13 @@ Namespace ASP
             ' Culture is initialized before any child control is built, so a culture chosen there
             ' applies to every control created below.
             Me.InitializeCulture()
-            Dim headControl As HtmlHead
-            Dim formControl As HtmlForm
             Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
             ' This tree has no render delegate, so its literals, head and form render in the order
             ' they are added here.
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
-            headControl = Me.__BuildControlHead1()
-            parser.AddParsedSubObject(headControl)
+            parser.AddParsedSubObject(Me.__BuildControlHead1())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "<body>" & vbCrLf & "    "))
-            formControl = Me.__BuildControlform1()
-            parser.AddParsedSubObject(formControl)
+            parser.AddParsedSubObject(Me.__BuildControlform1())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf))
         End Sub
 
