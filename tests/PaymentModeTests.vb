@@ -3,7 +3,7 @@ Imports System.Net.Http
 
 Public Class PaymentModeTests
 
-    ' Job 1: a new payment fills the amounts in the hospital's decimals with no thousands separator,
+    ' A new payment fills the amounts in the hospital's decimals with no thousands separator,
     ' the lists, the part-pay receipt number and date, the mandatory marks and the user.
     <Fact>
     Public Sub OpensForNewPayment()
@@ -29,7 +29,7 @@ Public Class PaymentModeTests
         Assert.Contains("FormatNumbers();", html)
     End Sub
 
-    ' Job 2: a bill's amounts take each branch of Page_Load: cash alone covers, cash short but
+    ' A bill's amounts take each branch of Page_Load: cash alone covers, cash short but
     ' the total over, all short.
     <Fact>
     Public Sub OpensForExistingBillInEachBranch()
@@ -58,7 +58,7 @@ Public Class PaymentModeTests
         Assert.Contains(">Pending Amount</span>", html)
     End Sub
 
-    ' Job 2: the bill's instrument, bank and swipe details; a "B" type chooses and shows the bank
+    ' The bill's instrument, bank and swipe details; a "B" type chooses and shows the bank
     ' list, another shows the bank name.
     <Fact>
     Public Sub PrefillsBankAndCardDetailsByType()
@@ -86,7 +86,7 @@ Public Class PaymentModeTests
         Assert.Equal("0", Site.Selected(html, "ddlSwipe"))
     End Sub
 
-    ' Job 3: choosing a payment type posts back the update panel with return or pending worked out
+    ' Choosing a payment type posts back the update panel with return or pending worked out
     ' from the posted amounts, the bank list for a "B" type only, and the scripts that switch the
     ' bank name box and lock the cheque amount.
     <Fact>
@@ -123,7 +123,7 @@ Public Class PaymentModeTests
         Return site.Post("/Billing/PaymentMode.aspx?amt=1000", New FormUrlEncodedContent(fields), ajaxDelta:=True)
     End Function
 
-    ' Job 4: the page method answers a machine's code, the default machine for "undefined", and
+    ' The page method answers a machine's code, the default machine for "undefined", and
     ' null with a log line when the code is missing.
     <Fact>
     Public Sub GetswipemachineAnswersBankAndMachine()
@@ -136,7 +136,7 @@ Public Class PaymentModeTests
         Assert.Contains("Method : Getswipemachine", Site.LogLines().Skip(logged).Single())
     End Sub
 
-    ' Job 5: without a signed-in session the page sends the browser to the sign-in page.
+    ' Without a signed-in session the page sends the browser to the sign-in page.
     <Fact>
     Public Sub RedirectsToSignInWithoutSession()
         Dim site As New Site(followRedirects:=False)
@@ -146,7 +146,7 @@ Public Class PaymentModeTests
         Assert.Equal("/Login.aspx?ReturnUrl=%2fBilling%2fPaymentMode.aspx%3famt%3d1000", answer.Headers.Location.OriginalString)
     End Sub
 
-    ' Job 5: an exception that Page_Load catches (no hospital row) is written to the log file.
+    ' An exception that Page_Load catches (no hospital row) is written to the log file.
     <Fact>
     Public Sub LogsWhatPageLoadCatches()
         Dim site As New Site()
